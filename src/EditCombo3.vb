@@ -154,7 +154,7 @@ Public Class EditCombo3
         ' Combo1_SelectedIndexChanged refills Combo2 and Combo3 whenever Combo1's selection
         ' changes, so those two are set only after Combo1.
         Funkcije.SetCombo(Combo1, _sel1)                                             ' prva tabela so moduli
-        Funkcije.SetCombo(Combo2, 2)                                                 ' v drugi tabeli vedno nastavim and ali or 
+        Funkcije.SetCombo(Combo2, _sel2)                                             ' druga tabela je instanca modula
         Funkcije.SetCombo(Combo3, _sel3)                                             ' tretja tabela je signal
 
     End Sub
