@@ -197,15 +197,16 @@ Public Class EditFpcDigOut
             For D = 1 To SubItemCount
                 If LockedColumns.Contains(D) Then
                     For Each LI As ListViewItem In List1.Items
+                        LI.UseItemStyleForSubItems = False
                         LI.SubItems(D).BackColor = Color.FromKnownColor(KnownColor.ControlLight)
                     Next
                 End If
             Next
-
-            For Each TsMItem As ToolStripItem In PopupMnu.Items
-                TsMItem.Text = ResLang.GetString("Res18_FpcDigOut_" & TsMItem.Name)
-            Next
         End If
+
+        For Each TsMItem As ToolStripItem In PopupMnu.Items
+            TsMItem.Text = ResLang.GetString("Res18_FpcDigOut_" & TsMItem.Name)
+        Next
 
     End Sub
 
