@@ -201,13 +201,13 @@ Public Class EditCombo3
     End Sub
 
     ''' <summary>
-    ''' OK is disabled only for CombTrig with both lists filled and exactly one of the two keys
-    ''' zero.
+    ''' OK is disabled only for CombTrig with an item chosen in both lists and exactly one of the
+    ''' two keys zero.
     ''' </summary>
     Private Sub OK_Button_Enabled()
         OK_Button.Enabled = True
         If MySettings.Settings(SettKey).DecodeText <> "CombTrig" Then Exit Sub
-        If Combo1.Items.Count = 0 Or Combo3.Items.Count = 0 Then Exit Sub
+        If Combo1.SelectedIndex = -1 Or Combo3.SelectedIndex = -1 Then Exit Sub
         OK_Button.Enabled = False
         If CBool(Combo1.SelectedItem.Key = 0 And Combo3.SelectedItem.Key = 0) Then OK_Button.Enabled = True
         If CBool(Combo1.SelectedItem.Key > 0 And Combo3.SelectedItem.Key > 0) Then OK_Button.Enabled = True
