@@ -1,11 +1,4 @@
 Public Class EditCombo3Tests
-    Private Function Open(ByVal SettKey As String) As EditCombo3
-        Dim Dialog As New EditCombo3
-        Dialog.SettKey = SettKey
-        Dialog.Show()
-        Return Dialog
-    End Function
-
     Public Sub New()
         Fill.Reset()
         AddList("cbx_TrgInp1", 0, 4)
@@ -17,7 +10,7 @@ Public Class EditCombo3Tests
     <Fact>
     Public Sub CombTrigShowsStoredInputsAndWritesChosenOnes()
         AddSetting("TRG", "CombTrig", 9, 1, 2)
-        Using Dialog = Open("TRG")
+        Using Dialog = Open(Of EditCombo3)("TRG")
             Assert.Equal(1, Chosen(Dialog, "Combo1"))
             Assert.Equal(2, Chosen(Dialog, "Combo3"))
             Assert.False(Dialog.Controls("Combo2").Enabled)
@@ -32,7 +25,7 @@ Public Class EditCombo3Tests
     <Fact>
     Public Sub CombTrigFallsBackToFirstItemAndAllowsOkOnlyForBothZeroOrBothSet()
         AddSetting("TRG", "CombTrig", 0, 9, 0)
-        Using Dialog = Open("TRG")
+        Using Dialog = Open(Of EditCombo3)("TRG")
             Dim OK As Control = Dialog.Controls("OK_Button")
             Assert.Equal(0, Chosen(Dialog, "Combo1"))
             Assert.True(OK.Enabled)
@@ -48,7 +41,7 @@ Public Class EditCombo3Tests
     <Fact>
     Public Sub LogFunOffersFunctionsBelowMaxAndWritesOperationAndFunctions()
         AddSetting("FUN", "LogFun", 1, 7, 2, 3).Max = 4
-        Using Dialog = Open("FUN")
+        Using Dialog = Open(Of EditCombo3)("FUN")
             Assert.Equal(4, DirectCast(Dialog.Controls("Combo1"), ComboBox).Items.Count)
             Assert.Equal(4, DirectCast(Dialog.Controls("Combo3"), ComboBox).Items.Count)
             Assert.True(Dialog.Controls("Combo2").Enabled)
@@ -66,7 +59,7 @@ Public Class EditCombo3Tests
     Public Sub LogBaseUnpacksModuleInstanceSignalAndPacksThemBack()
         AddModule("3", 7, 8)
         AddSetting("BASE", "LogBase", 5127, 12)
-        Using Dialog = Open("BASE")
+        Using Dialog = Open(Of EditCombo3)("BASE")
             Assert.Equal("Module", Dialog.Controls("Label1").Text)
             Assert.Equal(3, Chosen(Dialog, "Combo1"))
             Assert.Equal(5, Chosen(Dialog, "Combo2"))
@@ -81,7 +74,7 @@ Public Class EditCombo3Tests
         AddModule("1", 0, 2)
         AddModule("2", 200, 3)
         AddSetting("BASE", "LogBase", 0, 0)
-        Using Dialog = Open("BASE")
+        Using Dialog = Open(Of EditCombo3)("BASE")
             Dim Instances As ComboBox = Dialog.Controls("Combo2")
             Dim Signals As ComboBox = Dialog.Controls("Combo3")
             Assert.Equal("-", Instances.Text)

@@ -15,13 +15,6 @@ Public Class EditFpcDigOutTests
         MySettings.ProtectionInstances.Items(Text) = New objProtectionInstance With {.Text = Text, .EnumNumber = EnumNumber}
     End Sub
 
-    Private Function Open(ByVal SettKey As String) As EditFpcDigOut
-        Dim Dialog As New EditFpcDigOut
-        Dialog.SettKey = SettKey
-        Dialog.Show()
-        Return Dialog
-    End Function
-
     Private Function List1(ByVal Dialog As Form) As ListView
         Return Dialog.Controls("List1")
     End Function
@@ -60,7 +53,7 @@ Public Class EditFpcDigOutTests
     Public Sub MatrixShowsRegistersTakesClicksAndWritesThemBack()
         AddSetting("PF_DO_INS", "", 217, 0, 0, 0).Action2 = "INS"
         MySettings.Settings("PF_DO_CB").Reg("1").New_ValueDec = 3
-        Using Dialog = Open("PF_DO_INS")
+        Using Dialog = Open(Of EditFpcDigOut)("PF_DO_INS")
             Assert.Equal(9, List1(Dialog).Columns.Count)
             Assert.Equal("T", List1(Dialog).Columns(3).Text)
             Assert.Equal("I> 1 2 4 3 0 0 0 0", Row(Dialog, 0))
@@ -81,14 +74,14 @@ Public Class EditFpcDigOutTests
     Public Sub ColumnsFollowLedFlagAndIoTypeAndRowsFollowCommands()
         MySettings.IO_Types.Items(3) = New ComboItem(24, "6 relays")
         AddSetting("PF_DO_COMM", "", 0, 0, 0, 0, 0, 0)
-        Using Dialog = Open("PF_DO_COMM")
+        Using Dialog = Open(Of EditFpcDigOut)("PF_DO_COMM")
             Assert.Equal(7, List1(Dialog).Columns.Count)
             Assert.Equal("Commands", List1(Dialog).Columns(0).Text)
             Assert.Equal("cbx_DI_Comm 3 0 0 0 0 0 0", Row(Dialog, 2))
         End Using
         AddSetting("PF_DO_LED", "", 0, 0, 0, 0).Action2 = "INS"
         MySettings.Settings("PF_DO_LED").Action2_Flag = "LED"
-        Using Dialog = Open("PF_DO_LED")
+        Using Dialog = Open(Of EditFpcDigOut)("PF_DO_LED")
             Assert.Equal(13, List1(Dialog).Columns.Count)
         End Using
     End Sub
@@ -99,7 +92,7 @@ Public Class EditFpcDigOutTests
             .Action2 = "INS"
             .Action2_Flag = "LED"
         End With
-        Using Dialog = Open("PF_DO_LED")
+        Using Dialog = Open(Of EditFpcDigOut)("PF_DO_LED")
             Assert.Equal("I> 0 0 0 0 0 0 0 0 1 0 0 3", Row(Dialog, 0))
             Dim Popup = ClickCell(Dialog, 1, 10)
             Assert.Equal("Non latched", Popup.Items("NonLatched").Text)
@@ -113,7 +106,7 @@ Public Class EditFpcDigOutTests
     Public Sub LockedColumnTakesNoClick()
         AddSetting("PF_DO_SRC", "", 0, 0, 0, 0).Action2 = "INS"
         MySettings.Settings("PF_DO_CB").Reg("1").New_ValueDec = 2
-        Using Dialog = Open("PF_DO_SRC")
+        Using Dialog = Open(Of EditFpcDigOut)("PF_DO_SRC")
             Assert.False(ClickCell(Dialog, 0, 2).Visible)
             Assert.True(ClickCell(Dialog, 0, 1).Visible)
         End Using
@@ -122,7 +115,7 @@ Public Class EditFpcDigOutTests
     <Fact>
     Public Sub ClearAllEmptiesEveryCell()
         AddSetting("PF_DO_COMM", "", 5, 0, 255, 0, 0, 0)
-        Using Dialog = Open("PF_DO_COMM")
+        Using Dialog = Open(Of EditFpcDigOut)("PF_DO_COMM")
             Click(Dialog, "btnClear")
             Assert.Equal("cbx_DI_Comm 2 0 0 0 0 0 0 0 0", Row(Dialog, 1))
             Click(Dialog, "OK_Button")

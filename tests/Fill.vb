@@ -31,6 +31,16 @@ Module Fill
         Return String.Join(" ", MySettings.Settings(Key).Reg.Values.Select(Function(r) r.New_ValueDec))
     End Function
 
+    ''' <summary>
+    ''' Opens a dialog on a setting as the program does: SettKey first, then the form is shown.
+    ''' </summary>
+    Public Function Open(Of T As {Form, New})(ByVal SettKey As String) As T
+        Dim Dialog As Object = New T
+        Dialog.SettKey = SettKey
+        Dialog.Show()
+        Return Dialog
+    End Function
+
     Public Sub Choose(ByVal Dialog As Form, ByVal Combo As String, ByVal Key As Integer)
         Dim Box As ComboBox = Dialog.Controls(Combo)
         Box.SelectedItem = Box.Items.Cast(Of ComboItem).First(Function(i) i.Key = Key)
