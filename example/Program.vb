@@ -19,20 +19,25 @@ Module Program
         AddInstance("Spare", 0)
 
         AddSetting("LOG_TRG", "CombTrig", 3).Reg("2").New_ValueDec = 1
-        AddSetting("LOG_FUN", "LogFun", 4).Max = 4
+        With AddSetting("LOG_FUN", "LogFun", 4)
+            .Max = 4                            ' offers functions 0 to 3
+            .Reg("1").New_ValueDec = 1          ' OR
+            .Reg("3").New_ValueDec = 2
+            .Reg("4").New_ValueDec = 3
+        End With
         With AddSetting("LOG_BASE", "LogBase", 2)
-            .Reg("1").New_ValueDec = 5122     ' module 3, instance 5, signal 2
+            .Reg("1").New_ValueDec = 5122       ' module 3, instance 5, signal 2
             .Reg("2").New_ValueDec = 12
         End With
         With AddSetting("PF_DO_SRC", "", 6)
             .Action2 = "INS"
-            .Reg("1").New_ValueDec = &H19       ' relay 1 latched, 2 non-latched, 3 latched
+            .Reg("1").New_ValueDec = &H19       ' I>: relay 1 latched, 2 non-latched, T assigned
         End With
         AddSetting("PF_DO_COMM", "", 6).Reg("3").New_ValueDec = &H13     ' command 2: relay 1 pulse, T assigned
         With AddSetting("PF_DO_LED", "", 6)
             .Action2 = "INS"
             .Action2_Flag = "LED"
-            .Reg("2").New_ValueDec = &HC1
+            .Reg("2").New_ValueDec = &HC1       ' I>: relay 9 latched, 12 pulse
         End With
         AddSetting("PF_DO_CB", "", 1).Reg("1").New_ValueDec = 3
 
