@@ -250,7 +250,9 @@ Public Class EditFpcDigOut
                 ' Centres the 16-pixel icon; a 62-pixel cell puts it 23 pixels in.
                 pt = New Point(e.SubItem.Bounds.X + (e.SubItem.Bounds.Width - 16) / 2, e.SubItem.Bounds.Y)
                 e.Graphics.DrawImage(ImageList1.Images(ImgIndex), pt)
-                e.Graphics.DrawString(e.SubItem.Text, e.SubItem.Font, New SolidBrush(e.SubItem.ForeColor), e.SubItem.Bounds.Location.X + ImageList1.Images(ImgIndex).Width, e.SubItem.Bounds.Location.Y)
+                Using TextBrush As New SolidBrush(e.SubItem.ForeColor)
+                    e.Graphics.DrawString(e.SubItem.Text, e.SubItem.Font, TextBrush, e.SubItem.Bounds.Location.X + ImageList1.Images(ImgIndex).Width, e.SubItem.Bounds.Location.Y)
+                End Using
             Case Else
                 e.DrawDefault = True
         End Select
