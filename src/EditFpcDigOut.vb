@@ -24,7 +24,6 @@ Public Class EditFpcDigOut
         Dim LI As ListViewItem    'List1 listviewitem
         Dim C_Num As Integer      'Column number
         Dim DOBitNum As Byte   '1st bit 0; last bit (12instance) 11
-        Dim DOByteNum As Byte
         Dim DOBitPos As Byte      '0-15 bit pos
         Dim DOBit As Object   'array of Digital Output bits
 
@@ -78,7 +77,6 @@ Public Class EditFpcDigOut
         Dim LI As ListViewItem    'List1 listviewitem 'Class listitem inherits from base class properties
         Dim C_Num As Integer      'Column number (listview columns)
         Dim DOBitNum As Byte   '1st bit 0; last bit (12instance) 11
-        Dim DOByteNum As Byte
         Dim DOBitPos As Byte      '0-15 bit pos
         Dim DOBit As Byte   'array of Digital Output bits
 
