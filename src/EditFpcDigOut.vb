@@ -55,17 +55,11 @@ Public Class EditFpcDigOut
                 ' The low bit of a pair marks latched and the high bit non-latched; pulse (3) sets
                 ' both.
                 If DOBit = 1 Or DOBit = 3 Then
-                    Dim Temp = MySettings.Settings(SettKey).Reg(CStr(DOBitNum))
-                    Dim DecValue As Long = Temp.New_ValueDec
-                    VkljuciBit(DecValue, DOBitPos, 1S)
-                    Temp.New_ValueDec = DecValue
+                    VkljuciBit(MySettings.Settings(SettKey).Reg(CStr(DOBitNum)).New_ValueDec, DOBitPos, 1S)
                 End If
 
                 If DOBit = 2 Or DOBit = 3 Then
-                    Dim Temp = MySettings.Settings(SettKey).Reg(CStr(DOBitNum))
-                    Dim DecValue As Long = Temp.New_ValueDec
-                    VkljuciBit(DecValue, DOBitPos + 1, 1S) 'Nelatched na +1
-                    Temp.New_ValueDec = DecValue
+                    VkljuciBit(MySettings.Settings(SettKey).Reg(CStr(DOBitNum)).New_ValueDec, DOBitPos + 1, 1S) 'Nelatched na +1
                 End If
             Next
         Next
