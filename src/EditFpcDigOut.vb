@@ -104,7 +104,7 @@ Public Class EditFpcDigOut
 
         Dim SubItemCount As Byte
         SubItemCount = 6                                          'Disable Breaker.Number.Unlock (0305H)
-        If CStr(MySettings.Settings(SettKey).Action2_Flag) = "LED" Then
+        If MySettings.Settings(SettKey).Action2_Flag = "LED" Then
             SubItemCount = 12
         Else
             If MySettings.IO_Types.Items(3).Key = 25 Then     'DO=25.Disable VFD (0305H)
@@ -127,7 +127,7 @@ Public Class EditFpcDigOut
             List1.Columns.Add(c.ToString, ColumnWidth, HorizontalAlignment.Center)
         Next
 
-        If CStr(MySettings.Settings(SettKey).Action2) = "INS" Then
+        If MySettings.Settings(SettKey).Action2 = "INS" Then
             List1.Columns(0).Text = ResLang.GetString("Res37_FPC_DO_Instances")
             For Each de As KeyValuePair(Of String, objProtectionInstance) In MySettings.ProtectionInstances.Items
                 If de.Value.EnumNumber > 0 Then
@@ -146,7 +146,7 @@ Public Class EditFpcDigOut
             Next
         End If
 
-        If CStr(MySettings.Settings(SettKey).Action2_Flag) <> "LED" Then
+        If MySettings.Settings(SettKey).Action2_Flag <> "LED" Then
             LockedColumns.Clear()
             If MySettings.Settings.ContainsKey("PF_DO_CB") Then
                 ' Register "1" holds a 1-based column number and must not exceed SubItemCount, or
@@ -276,7 +276,7 @@ Public Class EditFpcDigOut
         End If
 
         If ListColumn = 0 Then Exit Sub
-        If Not CStr(MySettings.Settings(SettKey).Action2_Flag) = "LED" Then
+        If Not MySettings.Settings(SettKey).Action2_Flag = "LED" Then
             ' Locked columns take no input, and they are only filled in outside LED mode.
             If LockedColumns.Contains(ListColumn) Then Exit Sub
         End If
