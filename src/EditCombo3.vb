@@ -209,8 +209,8 @@ Public Class EditCombo3
         If MySettings.Settings(SettKey).DecodeText <> "CombTrig" Then Exit Sub
         If Combo1.SelectedIndex = -1 Or Combo3.SelectedIndex = -1 Then Exit Sub
         OK_Button.Enabled = False
-        If CBool(Combo1.SelectedItem.Key = 0 And Combo3.SelectedItem.Key = 0) Then OK_Button.Enabled = True
-        If CBool(Combo1.SelectedItem.Key > 0 And Combo3.SelectedItem.Key > 0) Then OK_Button.Enabled = True
+        If Combo1.SelectedItem.Key = 0 And Combo3.SelectedItem.Key = 0 Then OK_Button.Enabled = True
+        If Combo1.SelectedItem.Key > 0 And Combo3.SelectedItem.Key > 0 Then OK_Button.Enabled = True
     End Sub
 
 #End Region
