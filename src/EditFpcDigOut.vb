@@ -13,7 +13,7 @@ Public Class EditFpcDigOut
     Private LockedColumns As New List(Of Byte)
     Private T_Column As Byte
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EditFpcDigOut_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadResStrings(Me)
         ' Rows, columns and T_Column must exist before PrenosVrednosti fills the cells.
         OblikujTabelo()
